@@ -64,9 +64,9 @@ Public Class Form1
         Dim flag As Boolean
         Dim fileName As String
         ' For example, "C:\a\photo.jpg" becomes "photo".
-        fileName = pic.Substring(pic.LastIndexOf("\") + 1)
+        fileName = pic.Substring(pic.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
         fileName = fileName.Substring(0, fileName.LastIndexOf("."))
-        flag = System.IO.File.Exists(Text2.Text & "\" & fileName & "." & c3.Text)
+        flag = System.IO.File.Exists(Text2.Text & IO.Path.DirectorySeparatorChar & fileName & "." & c3.Text.Substring(0, 3).ToLower())
         ' Only one "_renamed" suffix is added.
         If flag Then
             fileName += "_renamed"
@@ -85,31 +85,31 @@ Public Class Form1
         img = Picture.Image
         img = New Bitmap(img, w, h)
         If c3.Text = "Jpg" Then
-            img.Save(Text2.Text & "\" & fileName & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+            img.Save(Text2.Text & IO.Path.DirectorySeparatorChar & fileName & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
             ok = 1
         End If
         If c3.Text = "Bmp" Then
-            img.Save(Text2.Text & "\" & fileName & ".bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+            img.Save(Text2.Text & IO.Path.DirectorySeparatorChar & fileName & ".bmp", System.Drawing.Imaging.ImageFormat.Bmp)
             ok = 1
         End If
         If c3.Text = "Gif" Then
-            img.Save(Text2.Text & "\" & fileName & ".gif", System.Drawing.Imaging.ImageFormat.Gif)
+            img.Save(Text2.Text & IO.Path.DirectorySeparatorChar & fileName & ".gif", System.Drawing.Imaging.ImageFormat.Gif)
             ok = 1
         End If
         If c3.Text = "Tiff" Then
-            img.Save(Text2.Text & "\" & fileName & ".tif", System.Drawing.Imaging.ImageFormat.Tiff)
+            img.Save(Text2.Text & IO.Path.DirectorySeparatorChar & fileName & ".tif", System.Drawing.Imaging.ImageFormat.Tiff)
             ok = 1
         End If
         If c3.Text = "Png" Then
-            img.Save(Text2.Text & "\" & fileName & ".png", System.Drawing.Imaging.ImageFormat.Png)
+            img.Save(Text2.Text & IO.Path.DirectorySeparatorChar & fileName & ".png", System.Drawing.Imaging.ImageFormat.Png)
             ok = 1
         End If
         If c3.Text = "Emf" Then
-            img.Save(Text2.Text & "\" & fileName & ".emf", System.Drawing.Imaging.ImageFormat.Emf)
+            img.Save(Text2.Text & IO.Path.DirectorySeparatorChar & fileName & ".emf", System.Drawing.Imaging.ImageFormat.Emf)
             ok = 1
         End If
         If c3.Text = "Wmf" Then
-            img.Save(Text2.Text & "\" & fileName & ".wmf", System.Drawing.Imaging.ImageFormat.Wmf)
+            img.Save(Text2.Text & IO.Path.DirectorySeparatorChar & fileName & ".wmf", System.Drawing.Imaging.ImageFormat.Wmf)
             ok = 1
         End If
     End Sub
