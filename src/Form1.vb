@@ -1,6 +1,6 @@
 Public Class Form1
     Dim format As System.Drawing.Imaging.ImageFormat
-    Dim img As Bitmap
+    Dim img As Image
     Dim ok As Integer
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -112,6 +112,7 @@ Public Class Form1
             img.Save(Text2.Text & IO.Path.DirectorySeparatorChar & fileName & ".wmf", System.Drawing.Imaging.ImageFormat.Wmf)
             ok = 1
         End If
+        img.Dispose()
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -125,6 +126,7 @@ Public Class Form1
         Button1.Enabled = False
         Button2.Enabled = False
         Button3.Enabled = False
+        Try
         If Text1.Text = "" Then
             MsgBox("Please select a source...", MsgBoxStyle.Information, "ImRe 3.0")
         ElseIf Text2.Text = "" Then
@@ -147,8 +149,9 @@ Public Class Form1
             lst.AddRange(IO.Directory.GetFiles(Text1.Text, "*.tif"))
             lst.AddRange(IO.Directory.GetFiles(Text1.Text, "*.png"))
             lst.AddRange(IO.Directory.GetFiles(Text1.Text, "*.jpe"))
-            lst.AddRange(IO.Directory.GetFiles(Text1.Text, "*.jpeg"))
-            lst.AddRange(IO.Directory.GetFiles(Text1.Text, "*.tiff"))
+            ' On Windows "*.jpe" and "*.tif" also match ".jpeg" and ".tiff", so those are added only once.
+            lst.AddRange(Array.FindAll(IO.Directory.GetFiles(Text1.Text, "*.jpeg"), Function(f) Not lst.Contains(f)))
+            lst.AddRange(Array.FindAll(IO.Directory.GetFiles(Text1.Text, "*.tiff"), Function(f) Not lst.Contains(f)))
             Dim enm As System.Collections.Specialized.StringEnumerator = lst.GetEnumerator
             While enm.MoveNext
                 pic = enm.Current
@@ -156,7 +159,10 @@ Public Class Form1
                 Application.DoEvents()
                 ' rsz takes its size and pixels from Picture.Image, so the file must be loaded
                 ' here before rsz is called.
+                Dim shown As Image = Picture.Image
                 Picture.Image = Image.FromFile(pic)
+                ' The placeholder p.Image stays; each image that an earlier pass loaded is released.
+                If shown IsNot p.Image Then shown.Dispose()
                 rsz(pic)
             End While
             If Not ok <> 1 Then
@@ -165,10 +171,12 @@ Public Class Form1
                 MsgBox("No images to resize", MsgBoxStyle.Information, "ImRe 3.0")
             End If
         End If
+        Finally
         Rb1.Enabled = True
         Rb2.Enabled = True
         Button1.Enabled = True
         Button2.Enabled = True
         Button3.Enabled = True
+        End Try
     End Sub
 End Class

@@ -34,6 +34,9 @@ Public Class ResizeTests
             Assert.Equal({"Image Resized"}, said)
             Assert.Equal(New Size(40, 30), SizeOf(IO.Path.Combine(destination, "red.jpg")))
             Assert.True(f.Button3.Enabled)
+            ' rsz releases the bitmap that it wrote.
+            Dim written As Image = GetType(ImRe.Form1).GetField("img", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+            Assert.Throws(Of ArgumentException)(Function() written.Width)
         End Using
     End Sub
 
@@ -75,10 +78,12 @@ Public Class ResizeTests
     End Sub
 
     <Fact>
-    Public Sub AnEmptyWidthWritesNothingAndKeepsTheButtons()
+    Public Sub AnEmptyOrZeroWidthWritesNothingAndKeepsTheButtons()
         Using f = Open()
             Dim said = ProcessOne(f, RedPng(IO.Path.Combine(source, "red.png"), 80, 60), "", "30", "Pixels", "Jpg")
             Assert.Equal({"Please select a valid width..."}, said)
+            Assert.True(f.Button1.Enabled AndAlso f.Button2.Enabled AndAlso f.Button3.Enabled AndAlso f.Rb1.Enabled AndAlso f.Rb2.Enabled)
+            Assert.Throws(Of ArgumentException)(Sub() ProcessOne(f, IO.Path.Combine(source, "red.png"), "0", "30", "Pixels", "Jpg"))
             Assert.Empty(IO.Directory.GetFiles(destination))
             Assert.True(f.Button1.Enabled AndAlso f.Button2.Enabled AndAlso f.Button3.Enabled AndAlso f.Rb1.Enabled AndAlso f.Rb2.Enabled)
         End Using
@@ -98,8 +103,15 @@ Public Class ResizeTests
 
             RedPng(IO.Path.Combine(source, "a.png"), 80, 60)
             RedPng(IO.Path.Combine(source, "b.bmp"), 30, 20)
+            ' A real metafile: an empty 21x11 EMF, its header and end records only.
+            IO.File.WriteAllBytes(IO.Path.Combine(source, "c.emf"), Convert.FromBase64String(
+                "AQAAAFgAAAAAAAAAAAAAABMAAAAJAAAAAAAAAAAAAAARAgAACAEAACBFTUYAAAEAbAAAAAIAAAABAAAAAAAAAAAAAAAAAAAAgAcAADgEAAD8AQAAHQEAAA4AAAAUAAAAAAAAAAAAAAAUAAAA"))
             Assert.Equal({"Images Resized"}, Answering(Sub() f.Button3.PerformClick()))
+            ' A second run releases the image that the first one left in the preview.
+            Dim shown = f.Picture.Image
+            Answering(Sub() f.Button3.PerformClick())
+            Assert.Throws(Of ArgumentException)(Function() shown.Width)
         End Using
-        Assert.Equal({"a.jpg", "b.jpg"}, IO.Directory.GetFiles(destination).Select(AddressOf IO.Path.GetFileName).OrderBy(Function(n) n))
+        Assert.Equal({"a.jpg", "a_renamed.jpg", "b.jpg", "b_renamed.jpg", "c.jpg", "c_renamed.jpg"}, IO.Directory.GetFiles(destination).Select(AddressOf IO.Path.GetFileName).OrderBy(Function(n) n))
     End Sub
 End Class
