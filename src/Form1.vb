@@ -61,14 +61,12 @@ Public Class Form1
     ''' folder under pic's base name. Sets ok to 1 when c3 matches one of the seven formats.
     ''' </summary>
     Public Sub rsz(ByVal pic As String)
-        Dim flag As Boolean
         Dim fileName As String
         ' For example, "C:\a\photo.jpg" becomes "photo".
         fileName = pic.Substring(pic.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
         fileName = fileName.Substring(0, fileName.LastIndexOf("."))
-        flag = System.IO.File.Exists(Text2.Text & IO.Path.DirectorySeparatorChar & fileName & "." & c3.Text.Substring(0, 3).ToLower())
         ' Only one "_renamed" suffix is added.
-        If flag Then
+        If System.IO.File.Exists(Text2.Text & IO.Path.DirectorySeparatorChar & fileName & "." & c3.Text.Substring(0, 3).ToLower()) Then
             fileName += "_renamed"
         End If
         Dim w, h As Integer
@@ -82,8 +80,7 @@ Public Class Form1
             w = CInt(Picture.Image.Width * Val(Text3.Text) / 100)
             h = CInt(Picture.Image.Height * Val(Text4.Text) / 100)
         End If
-        img = Picture.Image
-        img = New Bitmap(img, w, h)
+        img = New Bitmap(Picture.Image, w, h)
         If c3.Text = "Jpg" Then
             img.Save(Text2.Text & IO.Path.DirectorySeparatorChar & fileName & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
             ok = 1
