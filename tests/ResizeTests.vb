@@ -63,7 +63,7 @@ Public Class ResizeTests
                 End Using
             Next
         End Using
-        Assert.Equal(7, IO.Directory.GetFiles(destination).Length)
+        Assert.Equal(kinds.Length, IO.Directory.GetFiles(destination).Length)
     End Sub
 
     <Fact>
